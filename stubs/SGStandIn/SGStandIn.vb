@@ -20,12 +20,12 @@ Module SGStandIn
                 Dim line As String = reader.ReadLine()
                 Do While line IsNot Nothing
                     Console.WriteLine(line)
-                    Dim value As String = Nothing
                     If line = "*IDN?" Then
                         writer.WriteLine("SG STAND-IN," & args(0) & "," & args(1) & ",0.00")
                     ElseIf line = "*OPT?" Then
                         writer.WriteLine(args(2))
                     ElseIf InStr(line, "?") > 0 Then
+                        Dim value As String = Nothing
                         If settings.TryGetValue(Left(line, Len(line) - 1), value) Then writer.WriteLine(value)
                     Else
                         Dim parts() As String = line.Split(New Char() {" "c}, 2)
