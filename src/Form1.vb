@@ -15,18 +15,20 @@ Public Class Form1
         SGId = VisaResource.Text & "::INSTR"
         If MsgBox("SG ID＝<" & SGId & ">" & vbLf & "で合っていますか?" & vbLf & "SGの<UTILITY:IOｺﾝﾌｨｸﾞ>で確認して下さい!", MsgBoxStyle.YesNo, "確認") = MsgBoxResult.No Then Exit Sub
         SG42 = rm.Open(SGId, AccessMode.NO_LOCK, 2000, "") '2000 timeout(ms)
-        SG42.SendEndEnabled = True
-        SGIdnQuery.Text = GetQResp42(SG42, "*IDN?")
-        ' オプション情報の取得
-        [Optional] = GetQResp42(SG42, "*OPT?")
-        ' The box is ticked only when the *OPT? reply is exactly this string.
-        If [Optional] = "OFFICAL" Then
-            MemoryopCheck.Checked = True
-        Else
-            MemoryopCheck.Checked = False
-        End If
-
-        SG42.Close()
+        Try
+            SG42.SendEndEnabled = True
+            SGIdnQuery.Text = GetQResp42(SG42, "*IDN?")
+            ' オプション情報の取得
+            [Optional] = GetQResp42(SG42, "*OPT?")
+            ' The box is ticked only when the *OPT? reply is exactly this string.
+            If [Optional] = "OFFICAL" Then
+                MemoryopCheck.Checked = True
+            Else
+                MemoryopCheck.Checked = False
+            End If
+        Finally
+            SG42.Close()
+        End Try
     End Sub
 
     Private Sub SetButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetButton.Click
@@ -36,9 +38,12 @@ Public Class Form1
         SGId = VisaResource.Text & "::INSTR"
         If MsgBox("SG ID＝<" & SGId & ">" & vbLf & "で合っていますか?" & vbLf & "SGの<UTILITY:IOｺﾝﾌｨｸﾞ>で確認して下さい!", MsgBoxStyle.YesNo, "確認") = MsgBoxResult.No Then Exit Sub
         SG42 = rm.Open(SGId, AccessMode.NO_LOCK, 2000, "") '2000 timeout(ms)
-        SG42.SendEndEnabled = True
-        SGIdnQuery.Text = GetQResp42(SG42, SendCommand.Text)
-        SG42.Close()
+        Try
+            SG42.SendEndEnabled = True
+            SGIdnQuery.Text = GetQResp42(SG42, SendCommand.Text)
+        Finally
+            SG42.Close()
+        End Try
     End Sub
     Public Function GetQResp42(ByVal sg43 As IMessage, ByVal command As String) As String
         Dim resp As String = ""
