@@ -45,17 +45,17 @@ Public Class Form1
             SG42.Close()
         End Try
     End Sub
-    Public Function GetQResp42(ByVal sg43 As IMessage, ByVal command As String) As String
+    Public Function GetQResp42(ByVal SG42 As IMessage, ByVal command As String) As String
         Dim resp As String = ""
         ' Each command is sent with a trailing LF, and SendEndEnabled also marks its end.
-        sg43.WriteString(command & vbLf)
+        SG42.WriteString(command & vbLf)
         ' A read is done only when the command contains "?", so a setting command returns ""
         ' instead of waiting out the 2000 ms timeout for a reply that never comes.
         If InStr(command, "?") > 0 Then
             ' if command is query, then read the return string and trim
             Dim rbuf As String = Space(256)
             ' At most 256 characters are read per call.
-            rbuf = sg43.ReadString(256)
+            rbuf = SG42.ReadString(256)
             resp = GPTrim(rbuf)
         End If
         Return resp
