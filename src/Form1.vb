@@ -66,8 +66,8 @@ Public Class Form1
     ''' "ABC,1" &amp; vbCr &amp; vbLf gives "ABC,1". The argument is left unchanged.
     ''' </summary>
     Public Function GPTrim(ByRef rbuf As String) As String
-        Dim ix, length As Object
-        Dim c As Object
+        Dim ix, length As Integer
+        Dim c As Integer
         Dim trimmed As String
         length = Len(rbuf)
         trimmed = ""
