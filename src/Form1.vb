@@ -53,7 +53,7 @@ Public Class Form1
         ' instead of waiting out the 2000 ms timeout for a reply that never comes.
         If InStr(command, "?") > 0 Then
             ' if command is query, then read the return string and trim
-            Dim rbuf As String = Space(256)
+            Dim rbuf As String
             ' At most 256 characters are read per call.
             rbuf = SG42.ReadString(256)
             resp = GPTrim(rbuf)
